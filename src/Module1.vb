@@ -57,6 +57,18 @@ Module Module1
         key.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles\" + profil, True).SetValue(valeur, data, type)
         Return Nothing
     End Function
+    'Le nom de la catégorie d'un profil réseau
+    Public Function nom_categorie(ByVal cat As String)
+        Select Case cat
+            Case "0"
+                Return "Réseau public"
+            Case "1"
+                Return "Réseau privé"
+            Case "2"
+                Return "Réseau privé avec domaine"
+        End Select
+        Return ""
+    End Function
     Public Function Deletenetwork(ByVal profil)
         key.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles\", True).DeleteSubKeyTree(profil)
         Return Nothing

@@ -93,14 +93,7 @@ Public Class reseaux
             'Et enfin la liste 
            Main.box_name_reseau.Text = box_name.Text
            Main.box_desc_reseau.Text = box_descr.Text
-            Select case cat_set 'On met le RadioButton en accord avec la catégorie
-                Case "0"
-                   Main.box_cat_reseau.Text = "Réseau public"
-                Case "1"
-                   Main.box_cat_reseau.Text = "Réseau privé"
-                Case "2"
-                    Main.box_cat_reseau.Text = "Réseau privé avec domaine"
-            End Select
+           Main.box_cat_reseau.Text = nom_categorie(cat_set)
             'FIN Et enfin la liste 
             
             Call populate_list(Main.listbox1) 'On corrige la liste
