@@ -39,6 +39,9 @@ Public Class reseaux
             box_descr.Text = get_profile_key(reg(n),"Description")                     'Desc
             cat = get_profile_key(reg(n),"Category")                                   'Catégorie
             LinkLabel1.Visible = True 
+            box_descr.Enabled = True
+            box_name.Enabled = True
+            r_dom.Enabled = True
   
         Else
             ' Unidentified networks share one category and have no editable name or description,

@@ -96,10 +96,17 @@ Public Class JobsTests
         ' Read as the program opens it: Mono keeps "key\" apart from "key" until it saves the store.
         Assert.Equal(1, Registry.LocalMachine.OpenSubKey(Signature & "\").GetValue("Category"))
         no_id = True
-        Assert.True(OpenReseaux().r_priv.Checked)
+        Dim g = OpenReseaux()
+        Assert.True(g.r_priv.Checked)
+        g.Close()
+        ' Opened by Main, modal, then cancelled: the window is kept, and must serve a profile whole.
+        Answer(1)
+        main.Button2.PerformClick()
+        g = OpenReseaux("Maison")
+        Assert.True(g.box_name.Enabled AndAlso g.box_descr.Enabled AndAlso g.r_dom.Enabled)
     End Sub
 
-    ' Clicks button n of the next message box (0: Oui, 1: Non), from inside its modal loop.
+    ' Clicks button n of the next modal window (message box: 0 Oui, 1 Non; reseaux: 1 Annuler), from inside its modal loop.
     Private Sub Answer(n As Integer)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
