@@ -40,9 +40,10 @@ Module Module1
     End Function
     'Recupere une valeur de clé dans un profil réseau
     Public Function get_profile_key(ByVal profile As String, ByVal valeur As String)
-        ' If the profile subkey does not exist, OpenSubKey returns Nothing and the chained call
-        ' fails.
-        Return key.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles\", False).OpenSubKey(profile).GetValue(valeur)
+        ' If the profile subkey does not exist, OpenSubKey returns Nothing and GetValue fails.
+        Using profiles As RegistryKey = key.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles\", False), regedit As RegistryKey = profiles.OpenSubKey(profile)
+            Return regedit.GetValue(valeur)
+        End Using
     End Function
     ' Ecris la valeur donnée a la clé donner
     'func_profil Octet/binary "REG_BINARY" Chaîne/String "REG_SZ" Double mot/dword "REG_DWORD_LITTLE_ENDIAN"
@@ -115,8 +116,8 @@ Module Module1
 
         regedit = key.OpenSubKey("SOFTWARE\Policies\Microsoft\Windows NT\CurrentVersion\NetworkList\Signatures\010103000F0000F0010000000F0000F0C967A3643C3AD745950DA7859209176EF5B87C875FA20DF21951640E807D7C24\", True)
         If regedit Is Nothing Then
-            ' Only the last key level is created here. The Signatures key itself is only opened.
-            regedit = key.OpenSubKey("SOFTWARE\Policies\Microsoft\Windows NT\CurrentVersion\NetworkList\Signatures\", True)
+            ' The Signatures key is created too when missing, as on machines without network policies.
+            regedit = key.CreateSubKey("SOFTWARE\Policies\Microsoft\Windows NT\CurrentVersion\NetworkList\Signatures\")
             regedit.CreateSubKey("010103000F0000F0010000000F0000F0C967A3643C3AD745950DA7859209176EF5B87C875FA20DF21951640E807D7C24", RegistryKeyPermissionCheck.Default)
         End If
         ' The key is opened again with write access because the result of CreateSubKey is not
@@ -131,8 +132,8 @@ Module Module1
         ' lets the next step run.
         On Error Resume Next
         Select Case action
-            Case 0 And netsvc.Status.Equals(ServiceProcess.ServiceControllerStatus.Running)
-                netsvc.Stop()
+            Case 0
+                If netsvc.Status.Equals(ServiceProcess.ServiceControllerStatus.Running) Then netsvc.Stop()
             Case 1 And (netsvc.Status.Equals(ServiceProcess.ServiceControllerStatus.Stopped) Or netsvc.Status.Equals(ServiceProcess.ServiceControllerStatus.StopPending))
                 netsvc.Start()
             Case 2
@@ -144,6 +145,7 @@ Module Module1
                 netsvc.Start()
                 netsvc.WaitForStatus(ServiceProcess.ServiceControllerStatus.Running, TimeSpan.FromSeconds(3))
         End Select
+        netsvc.Close()
         Return Nothing
     End Function
 
@@ -167,10 +169,8 @@ Module Module1
         batcontent.AppendLine("@echo off")
         batcontent.AppendLine("netsh interface dump > """ + appdir + "\" + exitfile + """")
         File.WriteAllText(appdir + "\" + exitbat, batcontent.ToString())
-        Process.Start(appdir + "\" + exitbat, 0)
-        ' Process.Start does not wait for the batch to finish. The batch file is deleted after a
-        ' fixed 2 second pause, not when netsh ends.
-        Threading.Thread.Sleep(2000)
+        ' The batch file is deleted once netsh has ended.
+        Process.Start(appdir + "\" + exitbat, 0).WaitForExit()
         My.Computer.FileSystem.DeleteFile(appdir + "\" + exitbat)
         Return Nothing
     End Function
@@ -180,8 +180,7 @@ Module Module1
         batcontent.AppendLine("@echo off")
         batcontent.AppendLine("netsh -f """ + appdir + "\" + profil_file + """")
         File.WriteAllText(appdir + "\" + exitbat, batcontent.ToString())
-        Process.Start(appdir + "\" + exitbat, 0)
-        Threading.Thread.Sleep(2000)
+        Process.Start(appdir + "\" + exitbat, 0).WaitForExit()
         My.Computer.FileSystem.DeleteFile(appdir + "\" + exitbat)
         Return Nothing
     End Function

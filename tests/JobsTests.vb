@@ -19,7 +19,6 @@ Public Class JobsTests
                 k.SetValue("Category", p(3), RegistryValueKind.DWord)
             End Using
         Next
-        Registry.LocalMachine.CreateSubKey(Signatures).Close()
         main = NetworkChanger.My.MyProject.Forms.Main
         main.Show()
     End Sub
@@ -86,7 +85,8 @@ Public Class JobsTests
 
     <Fact>
     Sub Unidentified_CategoryLandsUnderTheSignatureKey()
-        Registry.LocalMachine.DeleteSubKeyTree(Signature, False)
+        ' As on a machine without network policies: no Signatures key.
+        Registry.LocalMachine.DeleteSubKeyTree(Signatures, False)
         no_id = True
         Dim f = OpenReseaux()
         Assert.False(f.r_dom.Enabled)
