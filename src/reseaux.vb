@@ -11,11 +11,11 @@ Public Class reseaux
     ''' <summary>
     ''' Every close path passes here, so the next opening starts on a named profile at index 0.
     ''' </summary>
-    Private Sub Form2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub reseaux_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         n = 0
         no_id = false
     End Sub
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub reseaux_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
        ' n indexes both ListBox1 and the array from Get_net_profiles, so both must keep the same
        ' order.
