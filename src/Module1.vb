@@ -2,8 +2,6 @@ Option Compare Text
 
 Imports Microsoft.Win32
 Imports System.Diagnostics
-Imports System.Security.Principal
-Imports Microsoft
 Imports System.ServiceProcess
 Imports System.IO
 Imports System.Text
@@ -30,13 +28,8 @@ Module Module1
                     '//   Regedit
                     '// SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles
     Public Function Get_net_profiles()
-        Dim profiles As Array
-        Dim regedit As Microsoft.Win32.RegistryKey
-        Dim keyname As String = ""
         ' key must be assigned before any registry function here is called. It starts as Nothing.
-        regedit = key.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles\", False)
-        profiles = regedit.GetSubKeyNames
-        Return profiles
+        Return key.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\NetworkList\Profiles\", False).GetSubKeyNames
     End Function
     'Recupere une valeur de clé dans un profil réseau
     Public Function get_profile_key(ByVal profile As String, ByVal valeur As String)
@@ -150,10 +143,8 @@ Module Module1
     End Function
 
     Public Function list_array_dir(ByVal path As String)
-        Dim directory As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
         ' Subfolders are not searched.
-        directory = My.Computer.FileSystem.GetFiles(path, FileIO.SearchOption.SearchTopLevelOnly)
-        Return directory
+        Return My.Computer.FileSystem.GetFiles(path, FileIO.SearchOption.SearchTopLevelOnly)
     End Function
 
                     '//////////////////////////////////////////////
