@@ -70,14 +70,12 @@ Module Module1
     'Cette fonction sert à remplir la fenetre principale
     Public Function populate_list(ByVal list As ListBox)
         Dim net_profile As Array
-        Dim profile_name As String
         Dim i As String
         net_profile = Get_net_profiles()
         list.Items.Clear()
         For Each i In net_profile
             Console.WriteLine(get_profile_key(i, "ProfileName"))
-            profile_name = get_profile_key(i, "ProfileName")
-            list.Items.Add(profile_name)
+            list.Items.Add(get_profile_key(i, "ProfileName"))
         Next
         Return Nothing
     End Function

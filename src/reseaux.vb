@@ -144,9 +144,7 @@ Public Class reseaux
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' Only a Yes answer closes this window.
-        Dim vb_res as MsgBoxResult = suppr_procedure(n,main.ListBox1)
-
-        if vb_res = vbYes Then
+        if suppr_procedure(n,main.ListBox1) = vbYes Then
             me.Close()
         End If
     End Sub
